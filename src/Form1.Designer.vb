@@ -69,6 +69,8 @@ Partial Class Form1
         Me.Controls.Add(Me.Label1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Form1"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
         Me.Text = "Promotion"
         Me.ResumeLayout(False)
         Me.PerformLayout()
