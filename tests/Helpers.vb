@@ -25,3 +25,16 @@ Module Helpers
         Return text.Contains("IsViewable")
     End Function
 End Module
+
+Module Sites
+    Function Running() As Process()
+        Return Process.GetProcessesByName("PromotionSite")
+    End Function
+
+    Sub KillAll()
+        For Each site In Running()
+            site.Kill()
+        Next
+        Assert.True(WaitFor(Function() Running().Length = 0))
+    End Sub
+End Module
