@@ -51,7 +51,7 @@ Public Class Form1
 
             ' A null class name matches any top-level window with this title. The handle found is
             ' hidden with command 0 (SW_HIDE).
-            lResult = FindWindow1(lWindow, lCaption)
+            lResult = FindWindow(lWindow, lCaption)
             If lResult Then
                 ShowWindow(lResult, 0)
             End If
@@ -61,7 +61,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         closeiepop()
     End Sub
 
@@ -147,7 +147,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         closeiepop()
 
     End Sub

@@ -15,18 +15,23 @@ Module Helpers
         Return True
     End Function
 
-    ' True when the top-level X window with this title is mapped (xwininfo from x11-utils).
-    ' Pumps this thread's messages first, so that what a form asked of the X server has been sent.
-    Function Mapped(title As String) As Boolean
+    ' The map state of the top-level X window with this title (xwininfo from x11-utils): IsViewable,
+    ' IsUnMapped, or "" when there is none. This thread's messages are pumped first, so that what a
+    ' form asked of the X server has been sent.
+    Function MapState(title As String) As String
         Windows.Forms.Application.DoEvents()
         Dim info = Process.Start(New ProcessStartInfo("xwininfo", "-name " & title) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        Dim text = info.StandardOutput.ReadToEnd()
+        Dim output = info.StandardOutput.ReadToEnd()
         info.WaitForExit()
-        Return text.Contains("IsViewable")
+        Return Text.RegularExpressions.Regex.Match(output, "Map State: (\w+)").Groups(1).Value
     End Function
 End Module
 
 Module Sites
+    Function Start() As Process
+        Return Process.Start("PromotionSite.exe")
+    End Function
+
     Function Running() As Process()
         Return Process.GetProcessesByName("PromotionSite")
     End Function
@@ -38,3 +43,16 @@ Module Sites
         Assert.True(WaitFor(Function() Running().Length = 0))
     End Sub
 End Module
+
+' For tests that start the stand-in from stubs/ (on PATH): each starts and ends with no PromotionSite.
+Public MustInherit Class SiteTests
+    Implements IDisposable
+
+    Protected Sub New()
+        Sites.KillAll()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sites.KillAll()
+    End Sub
+End Class

@@ -5,7 +5,7 @@ Public Class StartTests
     Sub TheProgramBringsUpItsWindow()
         Dim program = Process.Start("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "promotion.exe") & """")
         Try
-            Assert.True(WaitFor(Function() Mapped("Promotion")))
+            Assert.True(WaitFor(Function() MapState("Promotion") = "IsViewable"))
         Finally
             program.Kill()
             program.WaitForExit()
@@ -16,13 +16,13 @@ Public Class StartTests
     Sub ClickingTheTrayIconHidesAndShowsTheWindow()
         Using form As New Form1
             form.Show()
-            Assert.True(WaitFor(Function() Mapped("Promotion")))
+            Assert.True(WaitFor(Function() MapState("Promotion") = "IsViewable"))
             Raise(form.Promotion, "OnClick")
             Assert.False(form.Visible)
-            Assert.True(WaitFor(Function() Not Mapped("Promotion")))
+            Assert.True(WaitFor(Function() MapState("Promotion") = "IsUnMapped"))
             Raise(form.Promotion, "OnClick")
             Assert.True(form.Visible)
-            Assert.True(WaitFor(Function() Mapped("Promotion")))
+            Assert.True(WaitFor(Function() MapState("Promotion") = "IsViewable"))
         End Using
     End Sub
 End Class

@@ -1,21 +1,12 @@
 Imports promotion
 
-' Each test starts the stand-in from stubs/ (on PATH) and leaves no PromotionSite running. Under Mono
-' Process.Responding is always False, so every check counts as unresponsive.
+'Under Mono Process.Responding is always False, so every check counts as unresponsive.
 Public Class WatchdogTests
-    Implements IDisposable
-
-    Public Sub New()
-        Sites.KillAll()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Sites.KillAll()
-    End Sub
+    Inherits SiteTests
 
     <Fact>
     Sub TheSixthUnresponsiveCheckKillsPromotionSiteAndArmsTheRestart()
-        Dim site = Process.Start("PromotionSite.exe")
+        Dim site = Sites.Start()
         Using form As New Form1
             For check = 1 To 5
                 Raise(form.Timer1, "OnTick")
@@ -30,7 +21,7 @@ Public Class WatchdogTests
 
     <Fact>
     Sub TheRestartLeavesOneNewPromotionSite()
-        Dim site = Process.Start("PromotionSite.exe")
+        Dim site = Sites.Start()
         Using form As New Form1
             form.Timer_kil.Enabled = True
             Raise(form.Timer_kil, "OnTick")
@@ -42,7 +33,7 @@ Public Class WatchdogTests
 
     <Fact>
     Sub TheTenMinuteTickReplacesPromotionSite()
-        Dim site = Process.Start("PromotionSite.exe")
+        Dim site = Sites.Start()
         Using form As New Form1
             Raise(form.Timer2, "OnTick")
             Assert.True(site.WaitForExit(5000))
