@@ -1,6 +1,6 @@
 Imports promotion
 
-'Under Mono Process.Responding is always False, so every check counts as unresponsive.
+' Under Mono Process.Responding is always False, so every check counts as unresponsive.
 Public Class WatchdogTests
     Inherits SiteTests
 
