@@ -8,7 +8,7 @@ Public Class Form1
     Public Declare Function FindWindow1 _
     Lib "user32" _
     Alias "FindWindowA" (ByVal lpClassName As String, _
- ByVal lpWindowName As String) As Long
+ ByVal lpWindowName As String) As IntPtr
 
     <DllImport("User32")> _
     Private Shared Function ShowWindow(ByVal hwnd As Integer, ByVal nCmdShow As Integer) As Integer
