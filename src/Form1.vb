@@ -28,11 +28,12 @@ Public Class Form1
         Try
 
 
-            ' The form starts hidden, and clicking the tray icon toggles it.
+            ' The form starts hidden (the Hide waits for the Show that raised Load to finish), and
+            ' clicking the tray icon toggles it.
             Promotion.Visible = True
             ShowIcon = False
             ShowInTaskbar = False
-            Me.Hide()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

@@ -18,6 +18,9 @@ Public Class PopupTests
     Sub EachButtonHidesAShowingPromotionSiteWindow()
         Using form As New Form1
             form.Show()
+            ' The window starts hidden; the tray icon shows it, as a user would, once Load's Hide has run.
+            Windows.Forms.Application.DoEvents()
+            Raise(form.Promotion, "OnClick")
             For Each button In {form.Button1, form.Button2}
                 Sites.KillAll()
                 Sites.Start()
