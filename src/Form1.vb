@@ -107,9 +107,9 @@ Public Class Form1
             Timer_kil.Enabled = False
             Dim procs As Process() = Process.GetProcessesByName("PromotionSite")
             ' Any instances still running are killed so that Start leaves a single copy.
-            For Each Process In procs
+            For Each processo In procs
 
-                Process.Kill()
+                processo.Kill()
             Next
             Process.Start("PromotionSite.exe")
         Catch ex As Exception
@@ -138,9 +138,9 @@ Public Class Form1
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         Try
             Dim procs As Process() = Process.GetProcessesByName("PromotionSite")
-            For Each Process In procs
+            For Each processo In procs
 
-                Process.Kill()
+                processo.Kill()
             Next
             Process.Start("PromotionSite.exe")
         Catch ex As Exception
