@@ -42,17 +42,9 @@ Public Class Form1
         Try
             Dim lResult As Long
 
-            Dim lWindow As String
-
-            Dim lCaption As String
-
-            lWindow = vbNullString
-
-            lCaption = "PromotionSite"
-
             ' A null class name matches any top-level window with this title. The handle found is
             ' hidden with command 0 (SW_HIDE).
-            lResult = FindWindow(lWindow, lCaption)
+            lResult = FindWindow(vbNullString, "PromotionSite")
             If lResult Then
                 ShowWindow(lResult, 0)
             End If
